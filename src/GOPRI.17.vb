@@ -212,4 +212,18 @@ Partial Public Class GOPRI
         g.DrawString(PR(343), FONTAP, Brushes.Black, 724, J5, stringFormat02)
 
     End Sub
+
+    ''' <summary>
+    ''' 丸太積み土留工（D(0) = 1）の壁体 ABCD の外形。点は DOATU が求めた LINEX, LINEY を使う。
+    ''' </summary>
+    Private Sub DODOME(ByVal DOD As Graphics)
+        DOD.DrawPolygon(Pens.Black, New PointF() {New PointF(LINEX(19), LINEY(19)), New PointF(LINEX(3), LINEY(3)), New PointF(LINEX(6), LINEY(6)), New PointF(LINEX(10), LINEY(10))})
+    End Sub
+
+    ''' <summary>
+    ''' 木枠詰石構造（D(0) = 2）の木枠の外形は壁体 ABCD と同じ。内側の A'B'C'D' は KIWAKUTUME が描く。
+    ''' </summary>
+    Private Sub KIWAKU(ByVal KIW As Graphics)
+        DODOME(KIW)
+    End Sub
 End Class

@@ -14,9 +14,9 @@ Partial Public Class GOPRI
         If NEWF = 999 Then Exit Sub
         Dim endd As String
         endd = System.IO.Directory.GetCurrentDirectory()
-        GRAPPATH1 = endd & "\MD2.BMP"
-        GRAPPATH2 = endd & "\MD3.BMP"
-        GRAPPATH3 = endd & "\MD4.BMP"
+        GRAPPATH1 = Path.Combine(endd, "MD2.BMP")
+        GRAPPATH2 = Path.Combine(endd, "MD3.BMP")
+        GRAPPATH3 = Path.Combine(endd, "MD4.BMP")
 
 
         ' Get a free file number. 

@@ -281,6 +281,7 @@ Partial Public Class GOPRI
         Try
             Me.FontDialogA.ShowEffects = True
             Me.FontDialogA.ShowDialog()
+            FONTA = FontDialogA.Font
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -298,6 +299,7 @@ Partial Public Class GOPRI
         Try
             Me.FontDialogB.ShowEffects = True
             Me.FontDialogB.ShowDialog()
+            FONTB = FontDialogB.Font
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -314,6 +316,7 @@ Partial Public Class GOPRI
         Try
             Me.FontDialogC.ShowEffects = True
             Me.FontDialogC.ShowDialog()
+            FONTC = FontDialogC.Font
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -324,6 +327,65 @@ Partial Public Class GOPRI
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' 入力：日付・ページ番号・フッターの設定をプレビューのシートに反映する。
+    ''' </summary>
+    Private Sub ButtonA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonA.Click, ButtonB.Click, ButtonC.Click
+        Try
+            PageSet()
+            Me.Show()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Try
+            Me.FontDialog1.ShowEffects = True
+            Me.FontDialog1.ShowDialog()
+            FONTST = FontDialog1.Font
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+        ButtonA_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' ページ設定：PPrintSetting を変更し、PrintArea がその余白で枠を取り直す。
+    ''' </summary>
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Try
+            Me.PageSetupDialog1.PageSettings = PPrintSetting
+            Me.PageSetupDialog1.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+        ButtonA_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' 倍率：自動は AutoZoom、500% ... 10% はその倍率。
+    ''' </summary>
+    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
+        If ComboBox6.SelectedItem = "自動" Then
+            PrintPreviewControl1.AutoZoom = True
+        Else
+            PrintPreviewControl1.Zoom = Val(ComboBox6.SelectedItem) / 100
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ComboBox6_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.Enter, ComboBoxA1.Enter, ComboBoxA2.Enter, ComboBoxB1.Enter, ComboBoxB2.Enter, ComboBoxC.Enter
+
+    End Sub
+
+    Private Sub GOPRI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Click, PrintPreviewControl1.Click
+
     End Sub
 
     Private Sub CheckBoxA_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxA.CheckedChanged

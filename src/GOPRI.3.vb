@@ -98,6 +98,86 @@ Partial Public Class GOPRI
         End With
     End Sub
     '----------------------------------------------------------------------------------
+    ''' <summary>
+    ''' 用紙枠取：ページ設定（PPrintSetting）から枠と余白の位置を求める。PrintDocument1_PrintPage
+    ''' が e から求めるのと同じく、枠は余白の内側を四方に 20 広げたもの（単位は 1/100 インチ）。
+    ''' </summary>
+    Private Sub PrintArea(ByVal PA As System.Drawing.Graphics)
+        With PPrintSetting
+            PAPERSIZEWIDTH = .PaperSize.Width
+            PAPERSIZEHEIGHT = .PaperSize.Height
+            XXTOP = .Margins.Left - 20
+            YYTOP = .Margins.Top - 20
+            XXWIDTH = .Bounds.Width - .Margins.Left - .Margins.Right + 40
+            YYHEIGHT = .Bounds.Height - .Margins.Top - .Margins.Bottom + 40
+            XXBOTTOM = PAPERSIZEWIDTH - .Bounds.Width + .Margins.Right
+            YYBOTTOM = PAPERSIZEHEIGHT - .Bounds.Height + .Margins.Bottom
+        End With
+    End Sub
+    '----------------------------------------------------------------------------------
+    ''' <summary>
+    ''' 枠線：WAKUSEN = 1 のとき用紙枠を描き、2 のときは描かない。
+    ''' </summary>
+    Private Sub GridLine(ByVal GL As System.Drawing.Graphics)
+        If WAKUSEN = 1 Then
+            GL.DrawRectangle(Pens.Black, XXTOP, YYTOP, XXWIDTH, YYHEIGHT)
+        End If
+    End Sub
+    '----------------------------------------------------------------------------------
+    ''' <summary>
+    ''' 日付の印刷：DateTimePickerA の日付を ComboBoxA1 の書式で、ComboBoxA2 の位置に書く。
+    ''' 書式・位置が空のときは一覧の最初の項目と同じに扱う。
+    ''' </summary>
+    Private Sub DateTime(ByVal DT As System.Drawing.Graphics)
+        If CheckBoxA.Checked = True Then
+            If CheckBoxAS.Checked = True Then
+                AXXX = NumericUpDownAX.Text
+                AYYY = NumericUpDownAY.Text
+            Else
+                AXXX = 0
+                AYYY = 0
+            End If
+            Dim FORM1 As String = ComboBoxA1.Text
+            If FORM1 = "" Then FORM1 = ComboBoxA1.Items(0)
+            CornerString(DT, Format(DateTimePickerA.Value, FORM1), FONTA, ComboBoxA2.Text, AXXX, AYYY, CheckBoxAU.Checked, CheckBoxAB.Checked)
+        End If
+    End Sub
+    '----------------------------------------------------------------------------------
+    ''' <summary>
+    ''' ページ番号の印刷：ComboBoxB1 の書式の XX をシート番号 BPNON に置き換え、ComboBoxB2 の位置に書く。
+    ''' </summary>
+    Private Sub PageNomber(ByVal PN As System.Drawing.Graphics)
+        If CheckBoxB.Checked = True Then
+            If CheckBoxBS.Checked = True Then
+                BXXX = NumericUpDownBX.Text
+                BYYY = NumericUpDownBY.Text
+            Else
+                BXXX = 0
+                BYYY = 0
+            End If
+            Dim FORM1 As String = ComboBoxB1.Text
+            If FORM1 = "" Then FORM1 = ComboBoxB1.Items(0)
+            CornerString(PN, Replace(FORM1, "XX", Format(BPNON, "00")), FONTB, ComboBoxB2.Text, BXXX, BYYY, CheckBoxBU.Checked, CheckBoxBB.Checked)
+        End If
+    End Sub
+    '----------------------------------------------------------------------------------
+    ''' <summary>
+    ''' 用紙枠の角（右上・左上・右下・左下、空は右上）に文字を書く。上は枠の上 10、下は枠の下 10、
+    ''' 左端は XXTOP、右端は PageFootor と同じく PAPERSIZEWIDTH - XXBOTTOM にそろえ、DX・DY だけ動かす。
+    ''' </summary>
+    Private Sub CornerString(ByVal CS As System.Drawing.Graphics, ByVal STR As String, ByVal FONTX As Font, ByVal CORNER As String, ByVal DX As Integer, ByVal DY As Integer, ByVal UNDERLINE As Boolean, ByVal BOX As Boolean)
+        Dim SZ As SizeF = CS.MeasureString(STR, FONTX)
+        Dim XL As Single = PAPERSIZEWIDTH - XXBOTTOM - SZ.Width + DX
+        Dim YT As Single = YYTOP - 10 - SZ.Height + DY
+        If CORNER = "左上" Or CORNER = "左下" Then XL = XXTOP + DX
+        If CORNER = "右下" Or CORNER = "左下" Then YT = YYTOP + YYHEIGHT + 10 + DY
+        CS.DrawString(STR, FONTX, Brushes.Black, XL, YT)
+        '下線。
+        If UNDERLINE = True Then CS.DrawLine(Pens.Black, XL, YT + SZ.Height, XL + SZ.Width, YT + SZ.Height)
+        '枠。
+        If BOX = True Then CS.DrawRectangle(Pens.Black, XL, YT, SZ.Width, SZ.Height)
+    End Sub
+    '----------------------------------------------------------------------------------
     Private Sub PageSet()
         ' Only layouts 5 and 6 are handled. For any other PageCount(4) value the preview is left
         ' as it was. Under layout 5 the page numbers run from 0 to 14.

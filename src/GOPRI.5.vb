@@ -97,6 +97,13 @@ Partial Public Class GOPRI
         KIT.DrawString("D'", FONTAP, Brushes.Black, LINEX(15) - 16, LINEY(15) - 16)
     End Sub
 #End Region
+    ''' <summary>
+    ''' 図の縮尺：XMAX×YMAX (m) の図が PLANSIZEX×PLANSIZEY の枠に収まる SSCALE を求める。図は
+    ''' 呼出し側が PLANX1, PLANY1 を基点に置く。
+    ''' </summary>
+    Private Sub GraphicsCALC()
+        SSCALE = Math.Min(PLANSIZEX / XMAX, PLANSIZEY / YMAX)
+    End Sub
     Private Sub RYUSEI(ByVal RYU As System.Drawing.Graphics)
         Dim MYPEN As Pen
 
