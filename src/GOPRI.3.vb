@@ -106,12 +106,15 @@ Partial Public Class GOPRI
         With PPrintSetting
             PAPERSIZEWIDTH = .PaperSize.Width
             PAPERSIZEHEIGHT = .PaperSize.Height
+            '用紙の向きを考えたページの幅と高さ
+            Dim PW As Integer = If(.Landscape, PAPERSIZEHEIGHT, PAPERSIZEWIDTH)
+            Dim PH As Integer = If(.Landscape, PAPERSIZEWIDTH, PAPERSIZEHEIGHT)
             XXTOP = .Margins.Left - 20
             YYTOP = .Margins.Top - 20
-            XXWIDTH = .Bounds.Width - .Margins.Left - .Margins.Right + 40
-            YYHEIGHT = .Bounds.Height - .Margins.Top - .Margins.Bottom + 40
-            XXBOTTOM = PAPERSIZEWIDTH - .Bounds.Width + .Margins.Right
-            YYBOTTOM = PAPERSIZEHEIGHT - .Bounds.Height + .Margins.Bottom
+            XXWIDTH = PW - .Margins.Left - .Margins.Right + 40
+            YYHEIGHT = PH - .Margins.Top - .Margins.Bottom + 40
+            XXBOTTOM = PAPERSIZEWIDTH - PW + .Margins.Right
+            YYBOTTOM = PAPERSIZEHEIGHT - PH + .Margins.Bottom
         End With
     End Sub
     '----------------------------------------------------------------------------------
