@@ -93,7 +93,7 @@ Partial Public Class GOPRI
                 Y5 = Y5 + 56
 
                 ' In the substituted rows PR(210)×PR(404) takes the place of EI, PR(361) of β and
-                ' PR(390) of h, matching the symbolic row above.
+                ' PR(390) of h and PR(378) of H, matching the symbolic row above.
                 SIZE = .MeasureString(" 12 ×" & PR(210) & "×" & PR(404) & "×" & PR(361) & " ", FONTAP)
                 LINE3 = SIZE.Width
 
@@ -129,7 +129,7 @@ Partial Public Class GOPRI
 
                 .DrawString("＝", FONTAP, Brushes.Black, X5 + LINE1, Y5 + 44)
 
-                .DrawString("　× " & PR(390), FONTAP, Brushes.Black, X5 + LINE2 + LINE5, Y5 + 44)
+                .DrawString("　× " & PR(378), FONTAP, Brushes.Black, X5 + LINE2 + LINE5, Y5 + 44)
 
                 .DrawString("12 ×" & PR(210) & "×" & PR(404) & "×" & PR(361), FONTAP, Brushes.Black, X5 + LINE2 + LINE5 / 2, Y5 + 56, stringFormat01)
 
@@ -194,7 +194,7 @@ Partial Public Class GOPRI
 
                 .DrawString("＝", FONTAP, Brushes.Black, X5 + LINE1, Y5 + 44)
 
-                .DrawString("　× " & PR(390), FONTAP, Brushes.Black, X5 + LINE2 + LINE5, Y5 + 44)
+                .DrawString("　× " & PR(378), FONTAP, Brushes.Black, X5 + LINE2 + LINE5, Y5 + 44)
 
                 .DrawString("4 ×" & PR(210) & "×" & PR(404) & "×" & PR(361), FONTAP, Brushes.Black, X5 + LINE2 + LINE5 / 2, Y5 + 56, stringFormat01)
 

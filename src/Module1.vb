@@ -34,7 +34,8 @@ Module Module1
     Public X1, X4, X5, X6, Y1, Y2, Y5 As Single
     Public SIZE1 As SizeF
     Public A1, A2, A3, A4 As Double
-    Public PRINTSTART As Single
+    '見出しの左端（他のシートの見出しと同じ x = 116）
+    Public PRINTSTART As Single = 116
     Public VIEWX(6) As Single
     Public PLANX1, PLANY1, PLANSIZEX, PLANSIZEY, SSCALE, XMAX, YMAX As Double
     Public L1, L2, L3, H1, FAI, BETA, DELTA, Q, QT1 As Double

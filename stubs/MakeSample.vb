@@ -23,8 +23,8 @@ Module MakeSample
     Sub Make(ByVal FILE As String, ByVal UNIT As Integer, ByVal SURCHARGE As Boolean)
         Array.Clear(D, 0, D.Length) : Array.Clear(C, 0, C.Length)
         Array.Clear(X, 0, X.Length) : Array.Clear(Y, 0, Y.Length)
-        ' G: 1 tf = G の力の単位（従来単位 1、ＳＩ単位 9.80665 kN）
-        Dim G As Double = If(UNIT = 1, 1, 9.80665)
+        ' G: 力の単位（従来単位 1 tf、ＳＩ単位は 1 tf ≒ 10 kN の丸めた値）
+        Dim G As Double = If(UNIT = 1, 1, 10)
 
         '基本データ（Form2 の OK と同じ）
         D(0) = 3 : D(1) = UNIT : D(2) = 1 : D(3) = 1
@@ -66,7 +66,7 @@ Module MakeSample
         X(18) = X(7) : Y(18) = Y(7)
         X(8) = -0.75 : X(9) = -1.5                      '前面の地盤
         X(13) = -0.4 : X(14) = X(13) + BATTER : Y(14) = H   'h 寸法線
-        X(15) = X(5) + 0.5 : Y(15) = Y(5) : X(16) = X(15)   'H 寸法線
+        X(15) = X(5) + 1.5 : Y(15) = Y(5) : X(16) = X(15)   'H 寸法線
         X(17) = X(5)                                     '仮想背面の下端
         Y(19) = -0.4 : X(20) = B : Y(20) = -0.4          'B 寸法線
         X(21) = X(1) : Y(21) = Math.Max(Y(5), H) + 0.4 : X(22) = X(2) : Y(22) = Y(21)   'T 寸法線
