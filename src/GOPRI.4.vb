@@ -6,6 +6,7 @@ Partial Public Class GOPRI
     ''' Prints the single sheet chosen in NumericUpDown1, using the layout given by PageCount(4).
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        BitmapPrintController.UseFor(Me)
         ' The spinner number picks a document through the same table Button1_Click walks for the
         ' whole set, so both must be changed together when a sheet is added or moved. For example,
         ' sheet 9 is PrintDocument9 when PageCount(4) = 5 but PrintDocument7 when it is 6. If
@@ -265,6 +266,7 @@ Partial Public Class GOPRI
     ''' Prints the whole set from sheet 0 upward in one pass, one Print call per sheet.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        BitmapPrintController.UseFor(Me)
         ' Only this first print is inside Try. If it fails, the warning is shown and Exit Sub
         ' stops the whole set, so no later sheet is sent.
         Try
