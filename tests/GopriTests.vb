@@ -16,7 +16,8 @@ Module GopriTests
             {"date: position, offset, underline and box", AddressOf DateOption},
             {"page number and footer are drawn where their combo boxes say", AddressOf PageNumberAndFooter},
             {"the font chosen with フォント設定 is used on the sheet shown", AddressOf FontButton},
-            {"枠線の有無: Yes draws the frame, No leaves it off", AddressOf FrameLines}
+            {"枠線の有無: Yes draws the frame, No leaves it off", AddressOf FrameLines},
+            {"ページ設定: the frame follows the margins", AddressOf PageSetup}
         }
     End Function
 
@@ -174,6 +175,19 @@ Module GopriTests
             ShowSheet(G, N, "No")
             Check(Ink(Render(G), EDGE) = 0, "sheet " & N & " still has a frame")
         Next
+    End Sub
+
+    Sub PageSetup()
+        UseSample("sample.dat")
+        Dim G As GOPRI = OpenGopri()
+        ShowSheet(G, 1)
+        Dim SETTING As PageSettings = GetType(GOPRI).GetField("PPrintSetting", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(G)
+        SETTING.Margins = New Margins(200, 100, 100, 100)
+        ' ページ設定のボタンは隠れているので、ここでだけ見せて押す
+        G.Button5.Visible = True
+        AnswerDialog("OK", AddressOf G.Button5.PerformClick)
+        Dim B As Bitmap = Render(G)
+        Check(Ink(B, New Rectangle(178, 300, 5, 500)) > 400 AndAlso Ink(B, New Rectangle(78, 300, 5, 500)) = 0, "frame did not move to the new margin")
     End Sub
 
 End Module
