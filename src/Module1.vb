@@ -49,8 +49,8 @@ Module Module1
         'ファイルのデータを読込んで表示する
         FILE = "OLD"
         FFORM2 = "OLD"
-        Dim Form2 As New Form2
-        Form2.ShowDialog()
+        Dim F2 As New Form2
+        F2.ShowDialog()
         Application.Run(New GOPRI)
     End Sub
 

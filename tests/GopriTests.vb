@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' 印刷画面（GOPRI）のプレビュー：目次、各シート、日付・ページ番号・フッター・枠線
 Module GopriTests
 

@@ -30,7 +30,7 @@ Module PrintTests
         Check(G.IsDisposed, "閉じる")
     End Sub
 
-    ReadOnly PdfDir As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    ReadOnly PdfDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
     Function Pdfs() As String()
         If Not Directory.Exists(PdfDir) Then Return {}

@@ -1,6 +1,4 @@
-Imports System.Reflection
-
-' テストの実行と共通の手順。各テストは Tests に名前と処理で登録し、最後に「N passed, N failed」を出す。
+' テストの実行と共通の手順。各テストは Form2Tests, GopriTests, PrintTests の All に名前と処理で登録し、最後に「N passed, N failed」を出す。
 Module Runner
 
     Dim Passed, Failed As Integer
