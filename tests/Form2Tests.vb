@@ -84,12 +84,12 @@ Module Form2Tests
         Dim F As New Form2
         F.Show()
         F.TextBox201.Text = "変更"
-        Dim TEXT As String = AnswerMsgBox("Yes", AddressOf F.Button202.PerformClick)
+        Dim TEXT As String = AnswerDialog("Yes", AddressOf F.Button202.PerformClick)
         Check(TEXT = "データ再入力", "message " & TEXT)
         Check(Not F.IsDisposed AndAlso Not F.Radio204.Checked AndAlso Not F.Radio205.Checked AndAlso Not F.Radio206.Checked, "Yes did not clear the inputs")
         Check(NEW2 = 999 AndAlso FFORM2 = "", "Yes flags")
 
-        AnswerMsgBox("No", AddressOf F.Button202.PerformClick)
+        AnswerDialog("No", AddressOf F.Button202.PerformClick)
         Check(F.IsDisposed, "No did not close")
         Check(ReadString(PATH, 1) = "見本擁壁（従来単位）", "No saved")
     End Sub

@@ -26,7 +26,7 @@ Module GopriTests
     ''' <summary>利用者と同じく、スピナーでシートを選び 枠線の有無の設定 で表示し直す（枠線有り）。</summary>
     Sub ShowSheet(ByVal G As GOPRI, ByVal N As Integer, Optional ByVal FRAME As String = "Yes")
         G.NumericUpDown1.Value = N
-        AnswerMsgBox(FRAME, AddressOf G.Button6.PerformClick)
+        AnswerDialog(FRAME, AddressOf G.Button6.PerformClick)
     End Sub
 
     Sub ContentsList()
@@ -139,28 +139,6 @@ Module GopriTests
         AnswerDialog("OK", AddressOf G.ButtonFA.PerformClick)
         Check(Ink(Render(G), TopLeft) > SMALL * 2, "font size not applied on sheet 3")
     End Sub
-
-    ''' <summary>MsgBox でない模式ダイアログ（フォント、ページ設定）を ANSWER のボタンで閉じる。</summary>
-    Sub AnswerDialog(ByVal ANSWER As String, ByVal ACTION As Action)
-        Dim T As New Timer With {.Interval = 200}
-        AddHandler T.Tick, Sub()
-                               Dim F As Form = Application.OpenForms.Cast(Of Form).LastOrDefault()
-                               If F Is Nothing OrElse TypeOf F Is GOPRI Then Exit Sub
-                               For Each B As Button In Descendants(F).OfType(Of Button)()
-                                   If B.Text = ANSWER Then T.Stop() : B.PerformClick() : Exit For
-                               Next
-                           End Sub
-        T.Start()
-        Try
-            ACTION()
-        Finally
-            T.Dispose()
-        End Try
-    End Sub
-
-    Function Descendants(ByVal C As Control) As IEnumerable(Of Control)
-        Return C.Controls.Cast(Of Control).SelectMany(Function(K) {K}.Concat(Descendants(K)))
-    End Function
 
     Sub FrameLines()
         UseSample("sample.dat")

@@ -106,7 +106,7 @@ Module PrintTests
         Try
             Threading.Thread.Sleep(1000)
             Dim TEXT As String = Nothing
-            Dim PAGES = PrintedPages(0, Sub() TEXT = AnswerMsgBox("OK", AddressOf G.Button1.PerformClick))
+            Dim PAGES = PrintedPages(0, Sub() TEXT = AnswerDialog("OK", AddressOf G.Button1.PerformClick))
             Check(TEXT IsNot Nothing AndAlso TEXT.StartsWith("ErrorNo=999"), "message " & TEXT)
             Check(PAGES.Length = 0, "sent " & PAGES.Length & " sheets")
         Finally

@@ -57,20 +57,21 @@ Module Runner
     End Function
 
     ''' <summary>
-    ''' ACTION の間に開いたメッセージボックスを、文字が ANSWER のボタン（Yes, No, OK）で閉じ、その本文を返す。
+    ''' ACTION の間に開いた模式ダイアログ（メッセージボックス、フォント、ページ設定）を、文字が ANSWER の
+    ''' ボタン（Yes, No, OK）で閉じる。メッセージボックスならその本文を返す。
     ''' </summary>
-    Function AnswerMsgBox(ByVal ANSWER As String, ByVal ACTION As Action) As String
+    Function AnswerDialog(ByVal ANSWER As String, ByVal ACTION As Action) As String
         Dim TEXT As String = Nothing
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
-                               For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If F.GetType().Name <> "MessageBoxForm" Then Continue For
-                                   T.Stop()
-                                   TEXT = F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
-                                   For Each B As Control In F.Controls.Cast(Of Control).ToList()
-                                       If B.Text = ANSWER Then CType(B, Button).PerformClick()
-                                   Next
-                               Next
+                               Dim F As Form = Application.OpenForms.Cast(Of Form).LastOrDefault()
+                               If F Is Nothing OrElse TypeOf F Is GOPRI OrElse TypeOf F Is Form2 Then Exit Sub
+                               Dim B As Button = Descendants(F).OfType(Of Button).FirstOrDefault(Function(K) K.Text = ANSWER)
+                               If B Is Nothing Then Exit Sub
+                               T.Stop()
+                               Dim BODY As FieldInfo = F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                               If BODY IsNot Nothing Then TEXT = BODY.GetValue(F)
+                               B.PerformClick()
                            End Sub
         T.Start()
         Try
@@ -79,6 +80,10 @@ Module Runner
             T.Dispose()
         End Try
         Return TEXT
+    End Function
+
+    Function Descendants(ByVal C As Control) As IEnumerable(Of Control)
+        Return C.Controls.Cast(Of Control).SelectMany(Function(K) {K}.Concat(Descendants(K)))
     End Function
 
     ''' <summary>印刷画面をデータファイルで開く。</summary>
