@@ -112,9 +112,8 @@ Module PrintTests
         Finally
             Process.Start("cupsd").WaitForExit()
             For I = 1 To 30
-                Dim P As Process = Process.Start(New ProcessStartInfo("lpstat", "-r") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-                P.WaitForExit()
-                If P.ExitCode = 0 Then Exit For
+                Dim P As Process = Process.Start(New ProcessStartInfo("lpstat", "-r") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                If P.StandardOutput.ReadToEnd().Contains("scheduler is running") Then Exit For
                 Threading.Thread.Sleep(500)
             Next
         End Try
