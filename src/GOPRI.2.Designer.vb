@@ -130,6 +130,10 @@ Partial Class GOPRI
         '
         Me.PageSetupDialog1.AllowPaper = False
         '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        '
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.Button6)

@@ -94,6 +94,14 @@ Module GopriTests
         G.ButtonA.PerformClick()
         Dim BL As Bitmap = Render(G)
         Check(Diff(PLAIN, BL, BottomLeft) > 50 AndAlso Diff(PLAIN, BL, TopRight) = 0, "左下")
+        ' Timer1 が刻んだ後に描かれる日付は今日のもの
+        Dim UNTIL As Date = Now.AddMilliseconds(500)
+        Do While Now < UNTIL
+            Application.DoEvents()
+        Loop
+        Dim TICKED As Bitmap = Render(G)
+        G.DateTimePickerA.Value = Today
+        Check(Diff(TICKED, Render(G), BottomLeft) = 0, "the date drawn is not today's")
         G.CheckBoxAU.Checked = True
         G.CheckBoxAB.Checked = True
         G.ButtonA.PerformClick()
