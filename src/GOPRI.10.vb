@@ -129,6 +129,8 @@ Partial Public Class GOPRI
             TBNO = "B = " + Format(C(49), "##0.000") + " m"
             .DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
 
+            PENYR.Dispose()
+            PEN1.Dispose()
         End With
 
     End Sub
@@ -221,6 +223,8 @@ Partial Public Class GOPRI
             TBNO = "B = " + Format(C(49), "##0.000") + " m"
             .DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
 
+            PENYR.Dispose()
+            PEN1.Dispose()
         End With
 
     End Sub

@@ -111,12 +111,12 @@ Partial Public Class GOPRI
             .DrawString(PR(345), FONTAP, Brushes.Black, X5 + LINE2 + LINE4 / 2, Y5 + 116, stringFormat01)
 
             Y5 = Y5 + 148
-            ' The notes cover C(47) below 1, or strictly between 1 and 1.5 when D(0) is 1 or 3.
+            ' The notes cover C(47) below 1, or from 1 to just under 1.5 when D(0) is 1 or 3.
             ' Any other case prints no note and leaves Y5 unchanged.
             If C(47) < 1 Then
                 .DrawString("* 滑動に対する安全率が不足しています。", FONTAP, Brushes.Black, X5, Y5)
                 Y5 = Y5 + 32
-            ElseIf 1 < C(47) And C(47) < 1.5 Then
+            ElseIf 1 <= C(47) And C(47) < 1.5 Then
                 If D(0) = 1 Then
                     .DrawString("* 滑動に対する安全率が不足していますが、底面の傾斜及び杭により十分安定", FONTAP, Brushes.Black, X5, Y5)
                     .DrawString("   していると思われます。", FONTAP, Brushes.Black, X5, Y5 + 20)

@@ -267,18 +267,14 @@ Partial Public Class GOPRI
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         BitmapPrintController.UseFor(Me)
-        ' Only this first print is inside Try. If it fails, the warning is shown and Exit Sub
-        ' stops the whole set, so no later sheet is sent.
+        ' Every print is inside Try. If one fails, the warning is shown and no later sheet is
+        ' sent.
         Try
             ' BPNON is assigned just before each Print call. PrintDocument.Print raises its page
             ' events before it returns, so the number stays matched to the document being printed.
             ' Keep each assignment directly above its Print.
             BPNON = 0
             PrintDocument26.Print()
-        Catch
-            MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
-            Exit Sub
-        End Try
 
         ' The order of these calls is the printed order of the set and must match the spinner
         ' numbers in Button4_Click.
@@ -363,6 +359,9 @@ Partial Public Class GOPRI
             PrintDocument25.Print()
 
         End If
+        Catch
+            MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+        End Try
     End Sub
 
 

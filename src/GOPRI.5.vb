@@ -68,6 +68,7 @@ Partial Public Class GOPRI
         ' The axes extend 40 px and 15 px past the outline to leave room for the X and Y labels.
         KIT.DrawLine(MYPEN, LINEX(3), LINEY(3), LINEX(17) + 40, LINEY(3))
         KIT.DrawLine(MYPEN, LINEX(3), LINEY(3), LINEX(3), LINEY(17) - 15)
+        MYPEN.Dispose()
         KIT.DrawString("X", FONTAP, Brushes.Black, LINEX(17) + 20, LINEY(3) + 8)
         KIT.DrawString("Y", FONTAP, Brushes.Black, LINEX(3) - 12, LINEY(17) - 18)
 
@@ -115,7 +116,7 @@ Partial Public Class GOPRI
         L2 = 1
         L3 = 1.5
 
-        LINEX(24) = PLANX1 + (Math.Abs(X(24)) + 0) * SSCALE
+        LINEX(24) = PLANX1 + (Math.Abs(X(21)) + 0) * SSCALE
         LINEY(24) = PLANY1 + (Math.Abs(Y(23)) + 0) * SSCALE
 
         LINEX(25) = LINEX(24) + X(22) * SSCALE

@@ -86,6 +86,7 @@ Partial Public Class GOPRI : Inherits System.Windows.Forms.Form
         g.ResetTransform()
 
         g = Nothing
+        MyPen.Dispose()
     End Sub
 
     Private Sub MOKU(ByVal MO As Graphics)
@@ -241,6 +242,7 @@ Partial Public Class GOPRI : Inherits System.Windows.Forms.Form
         g.DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
 
         g = Nothing
+        MyPen.Dispose()
 
 
     End Sub

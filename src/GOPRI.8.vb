@@ -85,6 +85,7 @@ Partial Public Class GOPRI
             ' Pv is placed 15 px above PH so the two labels do not overlap.
             .DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
         End With
+        PE1.Dispose()
 
     End Sub
     Private Sub SDOATU(ByVal SDA As System.Drawing.Graphics)
@@ -161,6 +162,8 @@ Partial Public Class GOPRI
             .DrawString(DAT1, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 15)
             .DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
         End With
+        PE1.Dispose()
+        HA6.Dispose()
 
     End Sub
     Private Sub ZAHYOU(ByVal ZA As System.Drawing.Graphics)
@@ -178,6 +181,7 @@ Partial Public Class GOPRI
             .DrawString("X", FONTAP, Brushes.Black, LINEX(17) + 40, LINEY(3) + 8)
             .DrawString("Y", FONTAP, Brushes.Black, LINEX(3) - 12, LINEY(17) - 28)
         End With
+        SE1.Dispose()
     End Sub
     Private Sub ANTEI(ByVal AN As System.Drawing.Graphics)
 
@@ -239,5 +243,6 @@ Partial Public Class GOPRI
             .DrawString(TBNO, FONTAP, Brushes.Black, CSng((LINEX(6) + LINEX(7)) / 2), CSng((LINEY(6) + LINEY(7)) / 2 - 16), stringFormat01)
 
         End With
+        PE1.Dispose()
     End Sub
 End Class

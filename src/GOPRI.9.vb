@@ -68,6 +68,7 @@ Partial Public Class GOPRI
             .DrawString("F", FONTAP, System.Drawing.Brushes.Black, LINEX(11) - 4, LINEY(11) - 16)
 
         End With
+        DAIPEN.Dispose()
     End Sub
 
     Private Sub ZYOUSAI(ByVal ZS As System.Drawing.Graphics)
@@ -142,6 +143,8 @@ Partial Public Class GOPRI
             .DrawString("E", FONTAP, System.Drawing.Brushes.Black, LINEX(18) - 12, LINEY(18) - 16)
             .DrawString("F", FONTAP, System.Drawing.Brushes.Black, LINEX(11), LINEY(11) - 18)
         End With
+        DAIPEN.Dispose()
+        TRIBRUSH.Dispose()
 
     End Sub
 
@@ -246,6 +249,8 @@ Partial Public Class GOPRI
 
             .DrawString(TBNO, FONTAP, System.Drawing.Brushes.Black, (LINEX(6) + LINEX(7)) / 2.0, (LINEY(6) + LINEY(7)) / 2.0 - 16, stringFormat01)
 
+            CLPEN.Dispose()
+            DAIPENo.Dispose()
         End With
     End Sub
 

@@ -117,6 +117,14 @@ Module PrintTests
                 Threading.Thread.Sleep(500)
             Next
         End Try
+        ' 一枚目を送った後でプリンターがなくなる
+        Process.Start("lpadmin", "-p GONE -v cups-pdf:/ -E").WaitForExit()
+        Doc(G, 1).PrinterSettings.PrinterName = "GONE"
+        Process.Start("lpadmin", "-x GONE").WaitForExit()
+        Dim LATER As String = Nothing
+        Dim SENT = PrintedPages(1, Sub() LATER = AnswerDialog("OK", AddressOf G.Button1.PerformClick))
+        Check(LATER IsNot Nothing AndAlso LATER.StartsWith("ErrorNo=999"), "message after sheet 0: " & LATER)
+        Check(SENT.Length = 1, "sent " & SENT.Length & " sheets before the printer went")
     End Sub
 
 End Module
