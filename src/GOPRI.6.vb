@@ -11,7 +11,7 @@ Partial Public Class GOPRI : Inherits System.Windows.Forms.Form
         L2 = 1
         L3 = 1.5
 
-        LINEX(24) = PLANX1 + (Math.Abs(X(24)) + 0) * SSCALE
+        LINEX(24) = PLANX1 + (Math.Abs(X(21)) + 0) * SSCALE
         ' In this diagram Y is added to the screen y, so a positive Y is drawn downward. MOKU
         ' subtracts it instead.
         LINEY(24) = PLANY1 + (Math.Abs(Y(23)) + 0) * SSCALE
