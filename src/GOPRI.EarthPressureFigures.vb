@@ -47,7 +47,7 @@ Partial Public Class GOPRI
             LINE1 = CInt(.MeasureString(TBNO, FONTAP).Width)
             ' Rotated label: move to the mid-height of the span, lower by half the text width,
             ' then rotate -90 so the text reads upward centred on the span.
-            .TranslateTransform(CSng(LINEX(12) - 16), CSng((LINEY(12) + LINEY(13)) / 2 + LINE1 / 2))
+            .TranslateTransform(LINEX(12) - 16, (LINEY(12) + LINEY(13)) / 2 + LINE1 / 2)
             .RotateTransform(-90.0)
             .DrawString(TBNO, FONTAP, Brushes.Black, 0, 0)
             ' Must reset, or every later draw on this Graphics stays rotated and shifted.
@@ -55,7 +55,7 @@ Partial Public Class GOPRI
 
             TBNO = "Yp = " + Format(H1 / 3, "##0.000") + " m"
             LINE1 = CInt(.MeasureString(TBNO, FONTAP).Width)
-            .TranslateTransform(CSng(LINEX(27) - 16), CSng((LINEY(27) + LINEY(26)) / 2 + LINE1 / 2))
+            .TranslateTransform(LINEX(27) - 16, (LINEY(27) + LINEY(26)) / 2 + LINE1 / 2)
             .RotateTransform(-90.0)
             .DrawString(TBNO, FONTAP, Brushes.Black, 0, 0)
             .ResetTransform()
@@ -114,7 +114,7 @@ Partial Public Class GOPRI
             ' relies on LINEX(17) >= LINEX(18).
             .FillRectangle(HA6, LINEX(18), LINEY(17) - 26, LINEX(17) - LINEX(18), 16)    'jyunnkaisennR
             .DrawRectangle(PE1, LINEX(18), LINEY(17) - 26, LINEX(17) - LINEX(18) - 0, 16)    'jyunnkaisennR
-            .DrawString("q", FONTAP, Brushes.Black, CSng((LINEX(18) + LINEX(17)) / 2), CSng(LINEY(17) - 50), stringFormat01)   'ShadP
+            .DrawString("q", FONTAP, Brushes.Black, (LINEX(18) + LINEX(17)) / 2, LINEY(17) - 50, stringFormat01)   'ShadP
 
             X1 = 2 : Y1 = 4
             .DrawLine(Pens.Black, LINEX(13), LINEY(13), LINEX(13) - X1, LINEY(13) - Y1)
@@ -128,14 +128,14 @@ Partial Public Class GOPRI
 
             TBNO = "H = " + Format(H1, "##0.000") + " m"
             LINE1 = CInt(.MeasureString(TBNO, FONTAP).Width)
-            .TranslateTransform(CSng(LINEX(12) - 16), CSng((LINEY(12) + LINEY(13)) / 2 + LINE1 / 2))
+            .TranslateTransform(LINEX(12) - 16, (LINEY(12) + LINEY(13)) / 2 + LINE1 / 2)
             .RotateTransform(-90.0)
             .DrawString(TBNO, FONTAP, Brushes.Black, 0, 0)
             .ResetTransform()
 
             TBNO = "Yq = " + Format(H1 / 2, "##0.000") + " m"
             LINE1 = CInt(.MeasureString(TBNO, FONTAP).Width)
-            .TranslateTransform(CSng(LINEX(27) - 16), CSng((LINEY(27) + LINEY(26)) / 2 + LINE1 / 2))
+            .TranslateTransform(LINEX(27) - 16, (LINEY(27) + LINEY(26)) / 2 + LINE1 / 2)
             .RotateTransform(-90.0)
             .DrawString(TBNO, FONTAP, Brushes.Black, 0, 0)
             .ResetTransform()
@@ -240,7 +240,7 @@ Partial Public Class GOPRI
             .DrawString("M", FONTAP, Brushes.Black, LINEX(2) + 12, LINEY(2) + 8)
             .DrawString("B", FONTAP, Brushes.Black, LINEX(2) - 16, LINEY(2) + 4)
             TBNO = "B = " + Format(C(49), "##0.000") + " m"
-            .DrawString(TBNO, FONTAP, Brushes.Black, CSng((LINEX(6) + LINEX(7)) / 2), CSng((LINEY(6) + LINEY(7)) / 2 - 16), stringFormat01)
+            .DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
 
         End With
         PE1.Dispose()

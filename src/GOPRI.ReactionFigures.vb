@@ -2,7 +2,7 @@ Imports Microsoft.VisualBasic.FileIO
 Partial Public Class GOPRI
     Inherits System.Windows.Forms.Form
 
-#Region "Prover"
+#Region "SANKAKU・TENTO"
 
     ''' <summary>
     ''' Sets every point it reads (1 to 15) before drawing, so no coordinates from an earlier

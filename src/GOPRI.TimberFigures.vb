@@ -221,11 +221,11 @@ Partial Public Class GOPRI : Inherits System.Windows.Forms.Form
         X1 = 4 : Y1 = 2
         ' Both force arrows have their heads at node 23. The PH arrow comes in from 20 px to the
         ' right and the Pv arrow from 20 px above.
-        g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23) + CInt(20), LINEY(23))
+        g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23) + 20, LINEY(23))
         g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23) + X1, LINEY(23) - Y1)
         g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23) + X1, LINEY(23) + Y1)
         X1 = 2 : Y1 = 4
-        g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23), LINEY(23) - CInt(20))
+        g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23), LINEY(23) - 20)
         g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23) - X1, LINEY(23) - Y1)
         g.DrawLine(Pens.Black, LINEX(23), LINEY(23), LINEX(23) + X1, LINEY(23) - Y1)
 
